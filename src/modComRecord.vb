@@ -154,7 +154,7 @@ Public Module modComRecord
         rec.oIlto = CDbl(dR("ch_oilto"))
         rec.oHaesu = CInt(dR("ch_ohaesu"))
         rec.oChongto = CInt(dR("ch_ochongto"))
-        rec.oYongbup = CStr(dR("ch_oyongbup"))
+        rec.oYongbup = Trim(dR("ch_oyongbup") & "")
         rec.oSutak = Trim(dR("ch_osutak") & "")
         rec.Progress = Trim(dR("ch_progress") & "")
         rec.ProgressRtf = Trim(dR("ch_progressrtf") & "")

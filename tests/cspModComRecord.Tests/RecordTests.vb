@@ -35,12 +35,14 @@ Public Class RecordTests
         Dim row As DataRow = RowFor(Of chRecord)("ch_")
         row("ch_orderchongto") = "3000000000"
         row("ch_outage") = " 2 "
+        row("ch_oyongbup") = DBNull.Value
         row("ch_chamgo") = DBNull.Value
         Dim rec As chRecord = chReadFromRs(row)
         Assert.Equal(7.0, rec.gdAuto)
         Assert.Equal(7, rec.Dup1)
         Assert.Equal(3000000000L, rec.orderChongto)
         Assert.Equal(2.0, rec.Outage)
+        Assert.Equal("", rec.oYongbup)
         Assert.Equal("", rec.Chamgo)
         Assert.Equal("osutak", rec.oSutak)
         Assert.Equal("accert", rec.acCert)
