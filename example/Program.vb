@@ -4,23 +4,16 @@ Module Program
         Dim data As New DataSet()
         data.ReadXml(args(0))
         For Each table As DataTable In data.Tables
-            If table.TableName = "gdRecord" Then
-                Dim reader As IDataReader = table.CreateDataReader()
-                While reader.Read()
-                    Try
-                        Print(table.TableName, gdRecord.CreateStructByDataReader(reader))
-                    Catch ex As Exception
-                        Console.WriteLine(table.TableName & ": " & ex.Message)
-                    End Try
-                End While
-                Continue For
-            End If
+            ' The reader walks the same rows as table.Rows, one step per row.
+            Dim reader As IDataReader = table.CreateDataReader()
             For Each row As DataRow In table.Rows
+                reader.Read()
                 Try
                     Select Case table.TableName
                         Case "gd" : Print(table.TableName, gdReadFromRs(row))
                         Case "ch" : Print(table.TableName, chReadFromRs(row))
                         Case "la" : Print(table.TableName, laReadFromRs(row))
+                        Case "gdRecord" : Print(table.TableName, gdRecord.CreateStructByDataReader(reader))
                     End Select
                 Catch ex As Exception
                     Console.WriteLine(table.TableName & ": " & ex.Message)

@@ -3,15 +3,12 @@ Public Class RecordTests
     ' hold their lower-case name padded with spaces, numeric fields "7".
     Private Shared Function RowFor(Of T)(prefix As String) As DataRow
         Dim table As New DataTable()
+        Dim values As New List(Of Object)
         For Each f As FieldInfo In GetType(T).GetFields()
             table.Columns.Add(prefix & f.Name.ToLower())
+            values.Add(If(f.FieldType Is GetType(String), "  " & f.Name.ToLower() & "  ", "7"))
         Next
-        Dim row As DataRow = table.NewRow()
-        For Each f As FieldInfo In GetType(T).GetFields()
-            row(prefix & f.Name.ToLower()) = If(f.FieldType Is GetType(String), "  " & f.Name.ToLower() & "  ", "7")
-        Next
-        table.Rows.Add(row)
-        Return row
+        Return table.Rows.Add(values.ToArray())
     End Function
 
     <Fact>
@@ -64,17 +61,16 @@ Public Class RecordTests
 
     <Fact>
     Public Sub ReadersRejectAMissingColumnAndANullNumber()
-        Dim readers As New Dictionary(Of String, Action(Of DataRow)) From {
-            {"gd_", Sub(r) gdReadFromRs(r)}, {"ch_", Sub(r) chReadFromRs(r)}, {"la_", Sub(r) laReadFromRs(r)}}
-        Dim rows As New Dictionary(Of String, DataRow) From {
-            {"gd_", RowFor(Of gdRecord)("gd_")}, {"ch_", RowFor(Of chRecord)("ch_")}, {"la_", RowFor(Of laRecord)("la_")}}
-        For Each prefix As String In readers.Keys
-            Dim row As DataRow = rows(prefix)
-            row(prefix & "auto") = DBNull.Value
-            Assert.Throws(Of InvalidCastException)(Sub() readers(prefix)(row))
-            row(prefix & "auto") = "1"
-            row.Table.Columns.Remove(prefix & "etc10")
-            Assert.Throws(Of ArgumentException)(Sub() readers(prefix)(row))
+        Dim cases As (Prefix As String, Row As DataRow, Read As Action(Of DataRow))() = {
+            ("gd_", RowFor(Of gdRecord)("gd_"), Sub(r) gdReadFromRs(r)),
+            ("ch_", RowFor(Of chRecord)("ch_"), Sub(r) chReadFromRs(r)),
+            ("la_", RowFor(Of laRecord)("la_"), Sub(r) laReadFromRs(r))}
+        For Each c In cases
+            c.Row(c.Prefix & "auto") = DBNull.Value
+            Assert.Throws(Of InvalidCastException)(Sub() c.Read(c.Row))
+            c.Row(c.Prefix & "auto") = "1"
+            c.Row.Table.Columns.Remove(c.Prefix & "etc10")
+            Assert.Throws(Of ArgumentException)(Sub() c.Read(c.Row))
         Next
         Dim ch As DataRow = RowFor(Of chRecord)("ch_")
         ch("ch_outage") = DBNull.Value
