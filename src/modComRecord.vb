@@ -742,8 +742,7 @@ Public Module modComRecord
                 If Orderday Is Nothing Then
                     Return New List(Of String)()
                 Else
-                    Dim days As List(Of String) = Orderday.Split(","c).ToList()
-                    Return days.FindAll(Function(x) Not String.IsNullOrEmpty(x))
+                    Return Orderday.Split(","c).ToList().FindAll(Function(x) Not String.IsNullOrEmpty(x))
                 End If
             End Get
         End Property
